@@ -51,8 +51,9 @@ Public Class Editor
                     ' values becoming 0. For example, "Sol,10,20" yields Sol, 10, 20, 0, 0.
                     SData = MyComplexStream.ReadLine & ",0,0,0,0"
                     ' Commas and semicolons both separate fields. At most 8 pieces are made, and
-                    ' any separators beyond the seventh stay in the last piece.
+                    ' only the first ones, one for each column of the grid, are kept.
                     Dim XData As String() = SData.Split(",;".ToCharArray(), 8)
+                    ReDim Preserve XData(DataGrid.ColumnCount - 1)
                     DataGrid.Rows.Add(XData)
                 End While
                 MyComplexStream.Close()
