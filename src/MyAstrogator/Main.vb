@@ -12,6 +12,7 @@ Public Class Main
     Private longitudes As ArrayList = New ArrayList
     Private latitudes As ArrayList = New ArrayList
     Private hauteurs As ArrayList = New ArrayList
+    Private nts As ArrayList = New ArrayList
     Private vaisseaux As ArrayList = New ArrayList
     Private varlet As ArrayList = New ArrayList
 
@@ -346,13 +347,14 @@ Public Class Main
         longitudes.Clear()
         latitudes.Clear()
         hauteurs.Clear()
+        nts.Clear()
 
         Try
             Dim sr As StreamReader = New StreamReader(directoryFile, System.Text.Encoding.UTF8)
             Do While Not sr.EndOfStream
                 Dim results() As String
-                ' The padding ",0,0,0,0" guarantees results(1) to results(3) exist, so "Sol" alone
-                ' loads at 0,0,0. Comma and semicolon both separate fields.
+                ' The padding ",0,0,0,0" guarantees results(1) to results(4) exist, so "Sol" alone
+                ' loads at 0,0,0 with NT 0. Comma and semicolon both separate fields.
                 Dim directory_line As String = sr.ReadLine & ",0,0,0,0"
                 results = directory_line.Split(",;".ToCharArray, DirectoryDataFields)
                 DepartCombo.Items.Add(results(0))
@@ -360,6 +362,7 @@ Public Class Main
                 longitudes.Add(results(1))
                 latitudes.Add(results(2))
                 hauteurs.Add(results(3))
+                nts.Add(results(4))
             Loop
             sr.Close()
         Catch ex As Exception
@@ -401,6 +404,9 @@ Public Class Main
             ' A zero speed is not passed on.
             If VTL.Value <> 0 Then .VTL = VTL.Value
             .Distance = distance
+            ' The selected systems' NT picks the encounter tables of the first and last segments.
+            If DepartCombo.SelectedIndex >= 0 Then .NTDepart = nts(DepartCombo.SelectedIndex)
+            If ArriveeCombo.SelectedIndex >= 0 Then .NTArrivee = nts(ArriveeCombo.SelectedIndex)
             .ShowDialog()
         End With
     End Sub
