@@ -17,9 +17,7 @@ Public Class EditorTests
             Assert.Equal({"Sol", "Vega"}, main.DepartCombo.Items.Cast(Of String))
         End Using
     End Sub
-End Class
 
-Public Class EditorCellTests
     <Fact>
     Public Sub EditorChecksEachCellAndAsksBeforeClosingUnsaved()
         Using main = Start()

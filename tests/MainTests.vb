@@ -15,7 +15,6 @@ Public Class MainTests
             Assert.Equal({"Lent", "Rapide", "Nom seul", "Bizarre"}, main.StarshipList.Items.Cast(Of String))
             Assert.True(main.StarshipPanel.Enabled)
         End Using
-        DataFile("default.data")
         Using main = Start(Nothing, Nothing)
             Assert.False(main.DepartCombo.Enabled)
             Assert.False(main.ArriveeCombo.Enabled)
