@@ -8,7 +8,7 @@ Friend Module Helpers
     Friend ReadOnly DataDirectory As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), Application.ProductName)
 
     Friend Const Systems = "<Nord>" & vbLf & "Alpha,10,10,10,5" & vbLf & "Beta,13,14,10,2" & vbLf & "Gamma,1000,10,10" & vbLf & "Delta;10;10"
-    Friend Const Ships = "Lent,1,50" & vbLf & "Rapide,3000,7" & vbLf & "Nom seul" & vbLf & "Bizarre,x,y"
+    Friend Const Ships = "Lent,1,50" & vbLf & "Frégate+,3000,7" & vbLf & "Nom seul" & vbLf & "Bizarre,x,y"
 
     Friend Function DataFile(name As String, Optional lines As String = Nothing) As String
         Directory.CreateDirectory(DataDirectory)
@@ -20,11 +20,14 @@ Friend Module Helpers
     Friend Function Start(Optional systems As String = Helpers.Systems, Optional ships As String = Helpers.Ships) As MyAstrogator.Main
         DataFile("default.data", systems)
         DataFile("vaisseaux.data", ships)
+        Return Shown(New MyAstrogator.Main())
+    End Function
+
+    Friend Function Shown(Of T As Form)(form As T) As T
         RemoveHandler Application.ThreadException, AddressOf Rethrow
         AddHandler Application.ThreadException, AddressOf Rethrow
-        Dim main As New MyAstrogator.Main()
-        main.Show()
-        Return main
+        form.Show()
+        Return form
     End Function
 
     ''' <summary>An error in the program fails the test instead of opening Mono's error box.</summary>

@@ -12,7 +12,7 @@ Public Class MainTests
             main.Show()
             Assert.Equal({"<Nord>", "Alpha", "Beta", "Gamma", "Delta"}, main.DepartCombo.Items.Cast(Of String))
             Assert.Equal(5, main.ArriveeCombo.Items.Count)
-            Assert.Equal({"Lent", "Rapide", "Nom seul", "Bizarre"}, main.StarshipList.Items.Cast(Of String))
+            Assert.Equal({"Lent", "Frégate+", "Nom seul", "Bizarre"}, main.StarshipList.Items.Cast(Of String))
             Assert.True(main.StarshipPanel.Enabled)
         End Using
         Using main = Start(Nothing, Nothing)
@@ -63,6 +63,11 @@ Public Class MainTests
             Assert.Equal("", main.Cost.Text)
             Type(main, main.Cost, "1234")
             Assert.Equal(1234.ToString("##,##0"), main.Cost.Text)
+            ' The grouped number is read back when the box is left again, and an empty box can be left.
+            Type(main, main.Cost, main.Cost.Text)
+            Assert.Equal(1234.ToString("##,##0"), main.Cost.Text)
+            Type(main, main.Cost, "")
+            Assert.Same(main.CalculBt, main.ActiveControl)
         End Using
     End Sub
 
@@ -131,6 +136,11 @@ Public Class MainTests
             Calcul(main, "1,1,1", "2,1,")
             Assert.False(main.TravelBt.Enabled)
             Assert.Equal("10 heures", main.DureeLbl.Text)
+            ' Without a speed there is no travel log either.
+            Calcul(main, "1,1,1", "101,1,1")
+            main.VTL.Value = 0
+            Calcul(main, "1,1,1", "101,1,1")
+            Assert.False(main.TravelBt.Enabled)
         End Using
     End Sub
 
@@ -152,13 +162,27 @@ Public Class MainTests
 
     <Fact>
     Public Sub OuvrirLoadsAnotherDirectoryFile()
-        Using main = Start()
+        ' The lists that a missing file disabled take the loaded file.
+        Using main = Start(Nothing)
             Press("Open", DataFile("autre.data", "Sirius,5,6,7"))
             main.LoadMenuItem.PerformClick()
+            Assert.True(main.DepartCombo.Enabled And main.ArriveeCombo.Enabled)
             Assert.Equal({"Sirius"}, main.DepartCombo.Items.Cast(Of String))
             Assert.Equal({"Sirius"}, main.ArriveeCombo.Items.Cast(Of String))
             main.ArriveeCombo.SelectedIndex = 0
             Assert.Equal("7", main.Hauteur2.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EarlierMainReadsShipsAsWrittenAndOuvrirEnablesTheLists()
+        DataFile("vaisseaux.data", Ships)
+        Using main = Shown(New WindowsApplication1.Main())
+            Assert.Equal("Frégate+", main.StarshipList.Items(1))
+            Assert.False(main.DepartCombo.Enabled)
+            Press("Open", DataFile("autre.data", "Sirius,5,6,7"))
+            main.LoadMenuItem.PerformClick()
+            Assert.True(main.DepartCombo.Enabled And main.ArriveeCombo.Enabled)
         End Using
     End Sub
 

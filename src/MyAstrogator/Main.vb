@@ -34,7 +34,7 @@ Public Class Main
 
         Dim fichier_vaisseaux As String = dataDirectory & "\vaisseaux.data"
         Try
-            Dim sr As StreamReader = New StreamReader(fichier_vaisseaux, System.Text.Encoding.UTF7)
+            Dim sr As StreamReader = New StreamReader(fichier_vaisseaux, System.Text.Encoding.UTF8)
             Do While Not sr.EndOfStream
                 Dim results() As String
                 ' The padding ",0,0" guarantees results(1) and results(2) exist even for a line
@@ -146,7 +146,10 @@ Public Class Main
         DureeLbl.Text = ""
 
         '---- On ne fait rien si la distance est 0
-        If distance = 0 Then Exit Sub
+        If distance = 0 Then
+            TravelBt.Enabled = False
+            Exit Sub
+        End If
 
         TravelBt.Enabled = True
 
@@ -154,8 +157,9 @@ Public Class Main
 
         '---- Pas de calcul si VTL = 0
         If VTL.Value = 0 Then
-            ' This avoids a division by zero. The antimatter and cost labels keep their previous
-            ' text.
+            ' This avoids a division by zero, here and in the travel log, which Voyage would open.
+            ' The antimatter and cost labels keep their previous text.
+            TravelBt.Enabled = False
             Exit Sub
         End If
 
@@ -333,7 +337,7 @@ Public Class Main
 
     ''' <summary>
     ''' The lists are cleared before reading. On a read error, whatever lines were added so far
-    ''' stay, and both combos are disabled.
+    ''' stay, and both combos are disabled until a file is read whole.
     ''' </summary>
     Private Sub loadData(ByVal directoryFile As String)
         DepartCombo.Items.Clear()
@@ -365,6 +369,8 @@ Public Class Main
                 nts.Add(results(4))
             Loop
             sr.Close()
+            DepartCombo.Enabled = True
+            ArriveeCombo.Enabled = True
         Catch ex As Exception
             DepartCombo.Enabled = False
             ArriveeCombo.Enabled = False
@@ -413,7 +419,9 @@ Public Class Main
 
     Private Sub Cost_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Cost.Validating
         Dim value As Integer
-        If Not Int32.TryParse(Cost.Text, value) Then
+        ' An empty box can be left, and the grouped number written below reads back.
+        If Cost.Text = "" Then Exit Sub
+        If Not Int32.TryParse(Cost.Text, Globalization.NumberStyles.Integer Or Globalization.NumberStyles.AllowThousands, Nothing, value) Then
             Cost.Text = ""
             e.Cancel = True
         Else

@@ -32,9 +32,8 @@ Public Class Main
         Dim Lecteur As IO.StreamReader
         Try
             VaisseauxDATA = New String(2) {}
-            ' Ships are read as UTF-7 while systems are read as UTF-8, so each file must be saved
-            ' in its own encoding.
-            Lecteur = New IO.StreamReader(VaisseauxFILE, System.Text.Encoding.UTF7)
+            ' Ships are read as UTF-8, like systems.
+            Lecteur = New IO.StreamReader(VaisseauxFILE, System.Text.Encoding.UTF8)
             While Lecteur.EndOfStream = False
                 ' Ships use the same padding: "Cargo" alone becomes "Cargo,0", so entry 1 exists
                 ' with speed "0" and Vaisseaux stays aligned with StarshipList.
@@ -149,8 +148,9 @@ Public Class Main
         Dim Jours_ As Long = 0
         DureeLbl.Text = ""
 
-        ' For the same system both labels stay empty, and TravelBt keeps its earlier state.
+        ' For the same system both labels stay empty, and TravelBt is disabled.
         If Distance = 0 Then
+            TravelBt.Enabled = False
             Exit Sub
         Else
             TravelBt.Enabled = True
@@ -322,6 +322,8 @@ Public Class Main
                 Hauteurs.Add(UserData(3))
             End While
             Lecteur.Close()
+            DepartCombo.Enabled = True
+            ArriveeCombo.Enabled = True
         Catch ex As Exception
             DepartCombo.Enabled = False
             ArriveeCombo.Enabled = False
