@@ -74,6 +74,10 @@ Public Class Editor
                 If e.FormattedValue.ToString = "" Then
                     e.Cancel = True
                     DataGrid.Rows(e.RowIndex).ErrorText = "Le nom du système ne peut pas être vide"
+                ElseIf e.FormattedValue.ToString.IndexOfAny(",;".ToCharArray()) >= 0 Then
+                    ' Commas and semicolons separate the fields of the file, so a name cannot hold them.
+                    e.Cancel = True
+                    DataGrid.Rows(e.RowIndex).ErrorText = "Le nom du système ne peut contenir ni virgule ni point-virgule"
                 End If
 
             Case 3
@@ -132,8 +136,8 @@ Public Class Editor
                 End If
             End If
 
-            ' Empty only when the open dialog was cancelled. The save dialog reopens until a file
-            ' is chosen, so cancelling it does not skip the save.
+            ' Empty only when the open dialog was cancelled. Cancelling the save dialog too leaves
+            ' without saving.
             While pDirectoryFile = ""
                 Dim saveFileDialog1 As New SaveFileDialog()
                 With saveFileDialog1
@@ -150,6 +154,8 @@ Public Class Editor
                 Dim rep As DialogResult = saveFileDialog1.ShowDialog()
                 If rep = Windows.Forms.DialogResult.OK Then
                     pDirectoryFile = saveFileDialog1.FileName
+                Else
+                    Return
                 End If
             End While
 
@@ -159,14 +165,17 @@ Public Class Editor
                 Dim row As String = ""
                 If Not dr.IsNewRow Then
                     For Each cl As DataGridViewCell In dr.Cells
+                        ' Each cell keeps its column: one left unset is written as an empty field.
+                        If cl.ColumnIndex > 0 Then row &= ","
                         If Not cl.Value Is Nothing Then
-                            row &= IIf(row <> "", ",", "") & cl.Value.ToString
+                            row &= cl.Value.ToString
                         End If
                     Next
                 End If
-                ' Rows with no values are not written.
+                ' Rows with no values are not written. Empty fields at the end are dropped, so the
+                ' loader fills them with 0.
                 If row.Replace(",", "") <> "" Then
-                    MyComplexStream.WriteLine(row)
+                    MyComplexStream.WriteLine(row.TrimEnd(","c))
                 End If
             Next
             MyComplexStream.Close()

@@ -47,6 +47,8 @@ Public Class Editor
                     ' Both comma and semicolon separate fields; with the limit of 8, anything past
                     ' the seventh separator stays in the last piece.
                     row = line.Split(New Char() {","c, ";"c}, 8)
+                    ' Only the first pieces, one for each column of the grid, are kept.
+                    ReDim Preserve row(Me.DataGrid.ColumnCount - 1)
                     Me.DataGrid.Rows.Add(row)
                 Loop
                 Fic.Close()
@@ -69,6 +71,10 @@ Public Class Editor
                     e.Cancel = True
                     'Message d'erreur
                     Me.DataGrid.Rows(e.RowIndex).ErrorText = "Le nom du Système ne peut être vide"
+                ElseIf e.FormattedValue.ToString.IndexOfAny(New Char() {","c, ";"c}) >= 0 Then
+                    ' Commas and semicolons separate the fields of the file, so a name cannot hold them.
+                    e.Cancel = True
+                    Me.DataGrid.Rows(e.RowIndex).ErrorText = "Le nom du Système ne peut contenir ni virgule ni point-virgule"
                 End If
             Case 1, 2 'Longitude / Latitude
                 ' A failed parse leaves i at 0, so only parsed values can fail the upper bound;
@@ -133,8 +139,7 @@ Public Class Editor
             End If
             Dim sDataToSave As String
 
-            ' Cancelling the dialog leaves the name empty and reopens it, so this loop only ends
-            ' once a file is chosen.
+            ' Cancelling the dialog leaves without saving.
             Do Until Me.mDirectoryFile <> ""
                 Dim fichier As New SaveFileDialog
                 With fichier
@@ -150,6 +155,8 @@ Public Class Editor
                 Dim DlgResult As DialogResult = fichier.ShowDialog
                 If DlgResult = Windows.Forms.DialogResult.OK Then
                     mDirectoryFile = fichier.FileName
+                Else
+                    Exit Sub
                 End If
             Loop
 
@@ -161,14 +168,17 @@ Public Class Editor
                 sDataToSave = ""
                 If aRow.IsNewRow = False Then
                     For Each aCell In aRow.Cells
+                        ' Each cell keeps its column: one left unset is written as an empty field.
+                        If aCell.ColumnIndex > 0 Then sDataToSave &= ","
                         If aCell.Value IsNot Nothing Then
                             'Construire la chaine à écrire dans le fichier
-                            sDataToSave &= IIf(sDataToSave <> "", ",", "") & aCell.Value.ToString
+                            sDataToSave &= aCell.Value.ToString
                         End If
                     Next aCell
                 End If
-                'Ecrire ligne si la chaine existe
-                If sDataToSave.Replace(",", "") <> "" Then Fic.WriteLine(sDataToSave)
+                ' Ecrire ligne si la chaine existe. Empty fields at the end are dropped, so the loader
+                ' fills them with 0.
+                If sDataToSave.Replace(",", "") <> "" Then Fic.WriteLine(sDataToSave.TrimEnd(","c))
             Next aRow
             Fic.Close()
             ' Set only after a write, so closing after Ok does not ask again.
