@@ -44,4 +44,23 @@ Public Class TravellerTests
             Assert.Equal(1 + Int(CInt(row(1)) / 7), CInt(row(0)))
         Next
     End Sub
+
+    <Fact>
+    Public Sub NoPointDeVeriteLiesPastTheArrival()
+        ' On a 30 EAL trip, any event comes early in the last segment, before its midpoint.
+        Dim logged = 0
+        For i = 1 To 50
+            Using log = Shown(New MyAstrogator.Traveller With {.RouteInconnue = True, .VTL = 7, .Distance = 30})
+                Dim eals = log.TravelView.Items.Cast(Of ListViewItem).Select(Function(item) CInt(item.SubItems(1).Text))
+                Assert.All(eals, Sub(eal) Assert.InRange(eal, 1, 29))
+                logged += eals.Count
+            End Using
+            Using log = Shown(New WindowsApplication1.Traveller With {.RouteInconnue = True, .Distance = 30})
+                Dim eals = log.TravelBox.Items.Cast(Of String).Select(Function(item) CInt(item.Split(" "c)(0)))
+                Assert.All(eals, Sub(eal) Assert.InRange(eal, 1, 29))
+                logged += eals.Count
+            End Using
+        Next
+        Assert.NotEqual(0, logged)
+    End Sub
 End Class

@@ -115,8 +115,8 @@ Public Class Traveller
                                                CheckPoint1.ToString,
                                                EventText}))
 
-        ' Route inconnue : Point de Verité (si après le 1er EAL)
-        If (pRouteInconnue And EncounterAt <= 50) Then
+        ' Route inconnue : Point de Verité (si après le 1er EAL et avant la jonction)
+        If (pRouteInconnue And EncounterAt <= 50 And (parcours + 50) < pDistance) Then
             TravelView.Items.Add(New ListViewItem(New String() _
                                                   {EAL1.ToString,
                                                    (parcours + 50).ToString,

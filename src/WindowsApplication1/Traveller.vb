@@ -72,10 +72,10 @@ Public Class Traveller
     Private Sub NewEvent(ByVal EncounterAt As Integer, ByVal EventText As String)
 
         ' The checkpoint at 50 goes before or after the event, so the list stays in distance
-        ' order.
+        ' order; like the one at 100, it is listed only before the destination.
         If mRouteInconnue And EncounterAt > 50 Then TravelBox.Items.Add(CStr(Parcours + 50) & " EAL : " & "Point de Vérité")
         TravelBox.Items.Add(CStr(Parcours + EncounterAt) & " EAL : " & EventText)
-        If mRouteInconnue And EncounterAt <= 50 Then TravelBox.Items.Add(CStr(Parcours + 50) & " EAL : " & "Point de Vérité")
+        If mRouteInconnue And EncounterAt <= 50 And Parcours + 50 < mDistance Then TravelBox.Items.Add(CStr(Parcours + 50) & " EAL : " & "Point de Vérité")
         ' A checkpoint exactly at the destination is not listed.
         If mRouteInconnue And Parcours + 100 < mDistance Then TravelBox.Items.Add(CStr(Parcours + 100) & " EAL : " & "Point de Vérité")
 
@@ -214,7 +214,8 @@ Public Class Traveller
             ' and 10-12 (1 in 6) an encounter.
             Select Case Roll(2)
                 Case 2 To 4
-                    NewEvent(100, "Le Triche-Lumière est vide...")
+                    ' An empty leg is listed at its end, unless that lies past the destination.
+                    If Parcours + 100 <= mDistance Then NewEvent(100, "Le Triche-Lumière est vide...")
                 Case 5 To 9
                     Randomize()
                     RandomNumber = Int(100 * Rnd() + 1)
