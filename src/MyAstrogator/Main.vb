@@ -151,15 +151,15 @@ Public Class Main
             Exit Sub
         End If
 
-        TravelBt.Enabled = True
+        ' The travel log divides by the speed too, so Voyage needs one.
+        TravelBt.Enabled = VTL.Value <> 0
 
         DistanceLbl.Text = distance.ToString("###,##0.000") & " AL"
 
         '---- Pas de calcul si VTL = 0
         If VTL.Value = 0 Then
-            ' This avoids a division by zero, here and in the travel log, which Voyage would open.
-            ' The antimatter and cost labels keep their previous text.
-            TravelBt.Enabled = False
+            ' This avoids a division by zero. The antimatter and cost labels keep their previous
+            ' text.
             Exit Sub
         End If
 
