@@ -65,14 +65,14 @@ Public Class Main
     ''' </summary>
     Private Function inputValidated(ByVal inputBox As TextBox, ByVal maximumValue As Integer, ByRef returnValue As Integer) As Boolean
 
-        Inputvalidated = True
+        inputValidated = True
         If inputBox.Text = "" Then Exit Function
 
         If maximumValue = 0 Then maximumValue = Integer.Parse(New String("9"c, inputBox.MaxLength))
 
         If Not Integer.TryParse(inputBox.Text, returnValue) OrElse returnValue < 1 _
             Or returnValue > maximumValue Then
-            Inputvalidated = False
+            inputValidated = False
             returnValue = 0
             inputBox.Text = ""
         End If
@@ -141,7 +141,6 @@ Public Class Main
         Dim matieres As Integer
         Dim antimatieresCentaines, antimatieresDizaines, antimatieresHeures, antimatieresMinutes As Integer
         Dim vaisseau As Starship
-        Dim lbl As Label
 
         DureeLbl.Text = ""
 
@@ -181,8 +180,7 @@ Public Class Main
                 Else
                     DureeLbl.Text = rMinutes.ToString & IIf(rMinutes = 1, " minute", " minutes")
                     If (rSecondes > 0) Then
-                        lbl = DureeLbl
-                        lbl.Text &= ", " & rSecondes.ToString & IIf(rSecondes = 1, " seconde", " secondes")
+                        DureeLbl.Text &= ", " & rSecondes.ToString & IIf(rSecondes = 1, " seconde", " secondes")
                     End If
                 End If
             Else
@@ -193,19 +191,16 @@ Public Class Main
             '---- temps inferieurs à 1 année
             DureeLbl.Text = Jours.ToString & IIf(Jours = 1, " jour", " jours")
             If (rHeures > 0) Then
-                lbl = DureeLbl
-                lbl.Text &= ", " & rHeures.ToString & IIf(rHeures = 1, " heure", " heures")
+                DureeLbl.Text &= ", " & rHeures.ToString & IIf(rHeures = 1, " heure", " heures")
             End If
         Else
             '---- temps supérieurs ou egal à 1 année
             DureeLbl.Text = rAnnees.ToString & IIf(rAnnees = 1, " an", " ans")
             If (rJours > 0) Then
-                lbl = DureeLbl
-                lbl.Text &= ", " & rJours.ToString & IIf(rJours = 1, " jour", " jours")
+                DureeLbl.Text &= ", " & rJours.ToString & IIf(rJours = 1, " jour", " jours")
             End If
             If (rHeures > 0) Then
-                lbl = DureeLbl
-                lbl.Text &= ", " & rHeures.ToString & IIf(rHeures = 1, " heure", " heures")
+                DureeLbl.Text &= ", " & rHeures.ToString & IIf(rHeures = 1, " heure", " heures")
             End If
         End If
 
@@ -395,7 +390,7 @@ Public Class Main
     End Sub
 
     Private Sub QuitMenuItem_Click(sender As Object, e As EventArgs) Handles QuitMenuItem.Click
-        Application.[Exit]()
+        Application.Exit()
     End Sub
 
     Private Sub AboutMenuItem_Click(sender As Object, e As EventArgs) Handles AboutMenuItem.Click
