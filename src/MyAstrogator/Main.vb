@@ -14,7 +14,7 @@ Public Class Main
     Private hauteurs As ArrayList = New ArrayList
     Private nts As ArrayList = New ArrayList
     Private vaisseaux As ArrayList = New ArrayList
-    Private varlet As ArrayList = New ArrayList
+    Private starships As ArrayList = New ArrayList
 
     Friend Const DirectoryDataFields = 8
     Friend Const StarshipDataFields = 4
@@ -49,7 +49,7 @@ Public Class Main
                 vaisseau.Name = results(0)
                 If Not Integer.TryParse(results(1), vaisseau.VTL) Then vaisseau.VTL = 10
                 If Not Integer.TryParse(results(2), vaisseau.Cost) Then vaisseau.Cost = 0
-                varlet.Add(vaisseau)
+                starships.Add(vaisseau)
             Loop
             sr.Close()
         Catch ex As Exception
@@ -232,10 +232,10 @@ Public Class Main
             CoutLbl.Text = ""
             Exit Sub
         End If
-        ' varlet and StarshipList are filled in the same loop, so their indexes match. The price
+        ' starships and StarshipList are filled in the same loop, so their indexes match. The price
         ' per AL comes from the ship data, not from the Cost box. For example, 5 AL at 100 gives
         ' 500 credits.
-        vaisseau = varlet(StarshipList.SelectedIndex)
+        vaisseau = starships(StarshipList.SelectedIndex)
         If (vaisseau.Cost <> 0) Then
             CoutLbl.Text = (distance * vaisseau.Cost).ToString("###,###,##0") & " crédits"
         Else
@@ -269,7 +269,7 @@ Public Class Main
     Private Sub StarshipList_SelectedIndexChanged(sender As Object, e As EventArgs) Handles StarshipList.SelectedIndexChanged
         Dim v As Starship
         ' v.VTL must lie within the VTL control's range of 0 to 3000.
-        v = varlet(StarshipList.SelectedIndex)
+        v = starships(StarshipList.SelectedIndex)
         VTL.Value = v.VTL
         Cost.Text = v.Cost.ToString("###,##0")
     End Sub
