@@ -44,19 +44,19 @@ Public Class Editor
             If My.Computer.FileSystem.FileExists(pDirectoryFile) = False Then
                 My.Computer.FileSystem.WriteAllText(pDirectoryFile, "", False)
             Else
-                Dim MyComplexStream As New StreamReader(pDirectoryFile, System.Text.Encoding.UTF8)
-                Dim SData As String
-                While MyComplexStream.EndOfStream = False
+                Dim sr As New StreamReader(pDirectoryFile, System.Text.Encoding.UTF8)
+                Dim directory_line As String
+                While sr.EndOfStream = False
                     ' Appending four zeros means a short line still fills every column, missing
                     ' values becoming 0. For example, "Sol,10,20" yields Sol, 10, 20, 0, 0.
-                    SData = MyComplexStream.ReadLine & ",0,0,0,0"
+                    directory_line = sr.ReadLine & ",0,0,0,0"
                     ' Commas and semicolons both separate fields. At most 8 pieces are made, and
                     ' only the first ones, one for each column of the grid, are kept.
-                    Dim XData As String() = SData.Split(",;".ToCharArray(), 8)
-                    ReDim Preserve XData(DataGrid.ColumnCount - 1)
-                    DataGrid.Rows.Add(XData)
+                    Dim results As String() = directory_line.Split(",;".ToCharArray(), Main.DirectoryDataFields)
+                    ReDim Preserve results(DataGrid.ColumnCount - 1)
+                    DataGrid.Rows.Add(results)
                 End While
-                MyComplexStream.Close()
+                sr.Close()
             End If
             StatusLabel.Text = pDirectoryFile
         End If
@@ -160,7 +160,7 @@ Public Class Editor
             End While
 
             ' The file is overwritten in UTF-8, the same encoding the loader reads.
-            Dim MyComplexStream As New StreamWriter(pDirectoryFile, False, System.Text.Encoding.UTF8)
+            Dim sw As New StreamWriter(pDirectoryFile, False, System.Text.Encoding.UTF8)
             For Each dr As DataGridViewRow In DataGrid.Rows
                 Dim row As String = ""
                 If Not dr.IsNewRow Then
@@ -175,10 +175,10 @@ Public Class Editor
                 ' Rows with no values are not written. Empty fields at the end are dropped, so the
                 ' loader fills them with 0.
                 If row.Replace(",", "") <> "" Then
-                    MyComplexStream.WriteLine(row.TrimEnd(","c))
+                    sw.WriteLine(row.TrimEnd(","c))
                 End If
             Next
-            MyComplexStream.Close()
+            sw.Close()
             gridSaved = True
         End If
     End Sub
