@@ -92,14 +92,11 @@ Public Class Traveller
         ' unknown route.
         CheckPoint1 = parcours + EncounterAt
         CheckPoint2 = parcours + 50
-        ' EAL2 holds a distance here and is turned into its hour below, so this assignment must
-        ' come first.
-        EAL2 = parcours + 100
 
         ' Premier EAL
         EAL = CInt(1 + Int(CheckPoint1 / pVTL))
         EAL1 = CInt(1 + Int(CheckPoint2 / pVTL))
-        EAL2 = CInt(1 + Int(EAL2 / pVTL))
+        EAL2 = CInt(1 + Int((parcours + 100) / pVTL))
 
         ' Route inconnue : Point de Verité (si avant le 1er EAL)
         If (pRouteInconnue And EncounterAt > 50) Then
