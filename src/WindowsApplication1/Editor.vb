@@ -38,7 +38,7 @@ Public Class Editor
                 ' dialog.
                 My.Computer.FileSystem.WriteAllText(mDirectoryFile, "", False)
             Else
-                Dim row(3) As String
+                Dim row As String()
                 Dim line As String
                 Dim Fic As New System.IO.StreamReader(mDirectoryFile, System.Text.Encoding.UTF8)
                 Do While Fic.EndOfStream = False

@@ -31,7 +31,6 @@ Public Class Main
         Dim VaisseauxDATA As String()
         Dim Lecteur As IO.StreamReader
         Try
-            VaisseauxDATA = New String(2) {}
             ' Ships are read as UTF-8, like systems.
             Lecteur = New IO.StreamReader(VaisseauxFILE, System.Text.Encoding.UTF8)
             While Lecteur.EndOfStream = False
@@ -165,7 +164,7 @@ Public Class Main
 
         ' Example: 100 AL with MTL 1.20 at 10 EAL/h gives 12 hours. CLng rounds to the nearest
         ' hour, with halves going to even.
-        Heures = CLng(Distance * Convert.ToDouble(MTL) / Convert.ToDouble(VTL.Value))
+        Heures = CLng(Distance * MTL / VTL.Value)
         ' Example: 9000 hours gives 375 days and 0 hours, and 375 days gives 1 year and 10 days,
         ' shown as "1 an, 10 jours". A year is taken as 365 days.
         Jour = Math.DivRem(Heures, 24, Heures_)
@@ -307,7 +306,6 @@ Public Class Main
         Dim UserData As String()
         Dim Lecteur As IO.StreamReader
         Try
-            UserData = New String(3) {}
             Lecteur = New IO.StreamReader(DataFile, System.Text.Encoding.UTF8)
             While Lecteur.EndOfStream = False
                 ' The padding lets a line holding only a name still yield entries 1 to 3, read as
